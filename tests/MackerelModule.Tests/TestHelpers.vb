@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The tests' working folder (the program's C:\Mackerel\... files are plain file names in it), its database,
+''' and the message boxes that the forms show.
+''' </summary>
+Module TestHelpers
+
+    Public Messages As New List(Of String)
+
+    ''' <summary>Moves into a new folder of the test's own, with a licence file and a database made from src/Mackerel.sql.</summary>
+    Public Sub NewFolder(Optional licence As Boolean = True, Optional database As Boolean = True)
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "mackerel-" + Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Environment.CurrentDirectory = folder
+        Messages.Clear()
+        For Each shown As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            shown.Close()
+        Next
+        If licence Then File.WriteAllLines("C:\Mackerel\SchoolLicense.txt", {"0", "dns", "pw", "usr", "psw", "1001", "user"})
+        If database Then Query(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mackerel.sql")))
+    End Sub
+
+    ''' <summary>Runs SQL on C:\Mackerel\Mackerel.accdb, as a person would with sqlite3.</summary>
+    Public Function Query(sql As String) As DataTable
+        Using conn As New SqliteConnection("Data Source=C:\Mackerel\Mackerel.accdb")
+            conn.Open()
+            Dim table As New DataTable
+            table.Load(New SqliteCommand(sql, conn).ExecuteReader())
+            Return table
+        End Using
+    End Function
+
+    ''' <summary>Runs act; each message box that it shows is read into Messages and closed.</summary>
+    Public Sub Answering(act As Action)
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                        If box.GetType().Name = "MessageBoxForm" Then
+                                            Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                                            CType(box.AcceptButton, Button).PerformClick()
+                                        End If
+                                    Next
+                                End Sub
+        closer.Start()
+        Try
+            act()
+        Finally
+            closer.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>Opens a form as a person does, with the button of Main that names it; returns it.</summary>
+    Public Function OpenFromMain(Of T As Form)() As T
+        Dim start As New Main()
+        start.Show()
+        Answering(Sub() If GetType(T) Is GetType(Mackerel) Then start.MackerelI.PerformClick() Else start.MackerelII.PerformClick())
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible)
+    End Function
+
+    ''' <summary>Whether a form of type T is shown.</summary>
+    Public Function IsOpen(Of T)() As Boolean
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().Any(Function(f) TypeOf f Is T AndAlso f.Visible)
+    End Function
+End Module
