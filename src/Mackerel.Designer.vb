@@ -172,7 +172,7 @@ Partial Class Mackerel
         'ComboBox1
         '
         Me.ComboBox1.FormattingEnabled = True
-        Me.ComboBox1.Location = New System.Drawing.Point(180, 489)
+        Me.ComboBox1.Location = New System.Drawing.Point(111, 620)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(99, 21)
         Me.ComboBox1.TabIndex = 33
@@ -181,7 +181,7 @@ Partial Class Mackerel
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
-        Me.Label4.Location = New System.Drawing.Point(92, 493)
+        Me.Label4.Location = New System.Drawing.Point(14, 623)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(82, 13)
         Me.Label4.TabIndex = 34
@@ -230,7 +230,7 @@ Partial Class Mackerel
         '
         'TxtcifNo
         '
-        Me.TxtcifNo.Location = New System.Drawing.Point(319, 490)
+        Me.TxtcifNo.Location = New System.Drawing.Point(111, 591)
         Me.TxtcifNo.Name = "TxtcifNo"
         Me.TxtcifNo.Size = New System.Drawing.Size(99, 20)
         Me.TxtcifNo.TabIndex = 43
@@ -329,7 +329,7 @@ Partial Class Mackerel
         '
         Me.Label7.AutoSize = True
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
-        Me.Label7.Location = New System.Drawing.Point(285, 492)
+        Me.Label7.Location = New System.Drawing.Point(14, 594)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(28, 13)
         Me.Label7.TabIndex = 61
