@@ -17,6 +17,7 @@ Module TestHelpers
         Dim folder As String = Path.Combine(Path.GetTempPath(), "mackerel-" + Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Environment.CurrentDirectory = folder
+        Environment.SetEnvironmentVariable("MONO_BROWSER_ENGINE", "webkit")
         Messages.Clear()
         For Each shown As Form In Application.OpenForms.Cast(Of Form)().ToList()
             shown.Close()
@@ -53,6 +54,39 @@ Module TestHelpers
             closer.Stop()
         End Try
     End Sub
+
+    Private portalUrl As String
+
+    ''' <summary>The URL of the DMC stand-in (stubs/dmc) serving its students.tsv to user admin, password secret.</summary>
+    Public Function Portal() As String
+        If portalUrl Is Nothing Then
+            Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            free.Start()
+            Dim port As Integer = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+            free.Stop()
+            Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+            Dim server As Process = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" admin secret", Path.Combine(folder, "dmc.exe"), port, Path.Combine(folder, "students.tsv"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            server.StandardOutput.ReadLine()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() server.Kill()
+            portalUrl = "http://127.0.0.1:" & port & "/"
+        End If
+        Return portalUrl
+    End Function
+
+    ''' <summary>Opens the DMC stand-in in the form and logs in, as a person does.</summary>
+    Public Sub LogIn(form As Form, password As String)
+        form.Controls("TextBox1").Text = Portal()
+        CType(form.Controls("btnOpen"), Button).PerformClick()
+        form.Controls("InputEmail").Text = "admin"
+        form.Controls("InputPassword").Text = password
+        CType(form.Controls("btnSubmit"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>The value of the loaded page's input with that id, or Nothing.</summary>
+    Public Function PageValue(form As Form, id As String) As String
+        Dim input As HtmlElement = CType(form.Controls("WebBrowser1"), WebBrowser).Document.GetElementById(id)
+        Return If(input Is Nothing, Nothing, input.GetAttribute("Value"))
+    End Function
 
     ''' <summary>Opens a form as a person does, with the button of Main that names it; returns it.</summary>
     Public Function OpenFromMain(Of T As Form)() As T
