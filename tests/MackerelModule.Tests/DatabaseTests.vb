@@ -10,6 +10,7 @@ Public Class DatabaseTests
               "INSERT INTO DownLoad (ID, firstName, lastName, PIN) VALUES ('3', 'Somchai', 'Boonmee', '1103700000003');" +
               "INSERT INTO DownLoad (ID, firstName, lastName, PIN) VALUES ('1', 'Malee', 'Chaiyo', '1103700000002');" +
               "INSERT INTO DownLoad (ID, firstName, lastName, PIN) VALUES ('2', 'Anan', 'Arun', '1103700000001')")
+        IO.File.WriteAllLines("C:\Mackerel\MackerelUser.txt", {"teacher", "pass1"})
         Return OpenFromMain(Of Mackerel2)()
     End Function
 
@@ -17,6 +18,7 @@ Public Class DatabaseTests
     Public Sub OpeningShowsTheSchoolAndTheDownLoadList()
         Dim form As Mackerel2 = OpenWithThreeStudents()
         Assert.Equal("1001   Ban Khlong School", form.LblName.Text)
+        Assert.Equal({"teacher", "pass1"}, {form.InputEmail.Text, form.InputPassword.Text})
         Assert.Equal("C:\Mackerel\Mackerel.accdb   3 Records", form.LblRecord.Text)
         Assert.Equal({"1 Malee Chaiyo 1103700000002", "2 Anan Arun 1103700000001", "3 Somchai Boonmee 1103700000003"}, Grid(form))
     End Sub
