@@ -3,12 +3,14 @@
 '   STUDENTS_FILE: tab-separated UTF-8, first line = the DMC element ids (studentNo, firstNameTh, lastNameTh, ...).
 ' Pages: GET any path = login page; POST /login = search page (or the login page again with a message);
 ' POST /search = the student page (or a "not found" page). Past the login a session cookie is needed.
+' A search is by number, unless studentNo is empty, or is the number of the student shown last in that session
+' while the first or last name differs from that student's: then it is by first and last name.
 
 Module Dmc
     Dim Cols() As String
     Dim Rows As New List(Of String())
     Dim User, Pass As String
-    Dim Sessions As New List(Of String)
+    Dim Sessions As New Dictionary(Of String, String())
 
     Sub Main(args() As String)
         Dim lines() As String = File.ReadAllLines(args(1), Encoding.UTF8)
@@ -36,12 +38,12 @@ Module Dmc
     Function Answer(ctx As HttpListenerContext) As String
         Dim path As String = ctx.Request.Url.AbsolutePath
         Dim cookie As Cookie = ctx.Request.Cookies("DMCSESSION")
-        Dim loggedIn As Boolean = cookie IsNot Nothing AndAlso Sessions.Contains(cookie.Value)
+        Dim loggedIn As Boolean = cookie IsNot Nothing AndAlso Sessions.ContainsKey(cookie.Value)
         Dim form As Dictionary(Of String, String) = ReadForm(ctx.Request)
         If ctx.Request.HttpMethod = "POST" And path = "/login" Then
             If Value(form, "inputEmail") = User And Value(form, "inputPassword") = Pass Then
                 Dim id As String = Guid.NewGuid().ToString("N")
-                Sessions.Add(id)
+                Sessions.Add(id, Nothing)
                 ctx.Response.AppendCookie(New Cookie("DMCSESSION", id, "/"))
                 Return SearchPage("ค้นหานักเรียน", "", Nothing)
             End If
@@ -49,8 +51,13 @@ Module Dmc
         End If
         If ctx.Request.HttpMethod = "POST" And path = "/search" And loggedIn Then
             Dim no As String = Value(form, "studentNo").Trim
+            Dim first As String = Value(form, "firstNameTh").Trim
+            Dim last As String = Value(form, "lastNameTh").Trim
+            Dim shown As String() = Sessions(cookie.Value)
+            If shown IsNot Nothing AndAlso no = Cell(shown, "studentNo") AndAlso (first <> Cell(shown, "firstNameTh") Or last <> Cell(shown, "lastNameTh")) Then no = ""
             For Each r As String() In Rows
-                If (no <> "" And Cell(r, "studentNo") = no) Or (no = "" And Cell(r, "firstNameTh") = Value(form, "firstNameTh").Trim And Cell(r, "lastNameTh") = Value(form, "lastNameTh").Trim) Then
+                If (no <> "" And Cell(r, "studentNo") = no) Or (no = "" And Cell(r, "firstNameTh") = first And Cell(r, "lastNameTh") = last) Then
+                    Sessions(cookie.Value) = r
                     Return SearchPage("ข้อมูลนักเรียน", "", r)
                 End If
             Next

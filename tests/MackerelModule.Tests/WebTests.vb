@@ -14,6 +14,8 @@ Public Class WebTests
         Assert.Equal({"admin", "secret"}, File.ReadAllLines("C:\Mackerel\MackerelUser.txt"))
         Assert.Equal("", PageValue(form, "studentNo"))
 
+        form.TextID.Text = "10001"
+        form.Button3.PerformClick()
         form.TxtfirstNameTh.Text = "สมหญิง"
         form.TxtlastNameTh.Text = "รักเรียน"
         form.Button4.PerformClick()
