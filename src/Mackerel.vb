@@ -135,7 +135,7 @@ Public Class Mackerel
                 .Columns(0).Width = 60
                 .Columns(1).Width = 120
                 .Columns(2).Width = 120
-                .Columns(0).Width = 100
+                .Columns(3).Width = 100
 
             End With
             With Me.ComboBox1

@@ -135,12 +135,12 @@ Public Class Mackerel2
                 .Columns(0).Width = 60
                 .Columns(1).Width = 120
                 .Columns(2).Width = 120
-                .Columns(0).Width = 100
+                .Columns(3).Width = 100
 
             End With
             With Me.ComboBox1
                 .DisplayMember = "ID"
-                .ValueMember = "firstNameTh"
+                .ValueMember = "firstName"
                 .DataSource = dtx
             End With
 
@@ -328,7 +328,7 @@ Public Class Mackerel2
 
     Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
         'ค้นหาชื่อ-นามสกุล
-        If ExistID("firstNameTh") And ExistID("lastNameTh") Then
+        If ExistID("firstNameTh") And ExistID("lastNameTh") And ExistID("action") Then
             WebBrowser1.Document.GetElementById("firstNameTh").InnerText = TxtfirstNameTh.Text.ToString.Trim
             WebBrowser1.Document.GetElementById("lastNameTh").InnerText = TxtlastNameTh.Text.ToString.Trim
             WebBrowser1.Document.GetElementById("action").InvokeMember("click")
@@ -657,17 +657,18 @@ Public Class Mackerel2
                 Try
                     sSQL.Open()
                     sCMD.Connection = sSQL
-                    sCMD.CommandText = "Update DownLoad set PIN = @p1,firstName = @p2,lastName = @p3 where ID = @p4"
+                    sCMD.CommandText = "Update DownLoad set ID = @p1,firstName = @p2,lastName = @p3 where PIN = @p4"
                     sCMD.Parameters.Clear()
 
-                    sCMD.Parameters.AddWithValue("@p1", CStr(stPIN.Trim))
+                    sCMD.Parameters.AddWithValue("@p1", CStr(stID.Trim))
                     sCMD.Parameters.AddWithValue("@p2", CStr(stName.Trim))
                     sCMD.Parameters.AddWithValue("@p3", CStr(stLastName.Trim))
-                    sCMD.Parameters.AddWithValue("@p4", CStr(stID.Trim))
+                    sCMD.Parameters.AddWithValue("@p4", CStr(stPIN.Trim))
 
                     sCMD.ExecuteNonQuery()
                     sSQL.Close()
                 Catch ex As Exception
+                    sSQL.Close()
                     MsgBox(ex.Message)
                 End Try
             Else
@@ -690,6 +691,7 @@ Public Class Mackerel2
                     sCMD.ExecuteNonQuery()
                     sSQL.Close()
                 Catch ex As Exception
+                    sSQL.Close()
                     MsgBox(ex.Message)
                 End Try
 
@@ -786,6 +788,7 @@ Public Class Mackerel2
                 sCMD2.ExecuteNonQuery()
                 sSQL2.Close()
             Catch ex As Exception
+                sSQL2.Close()
                 MsgBox(ex.Message)
             End Try
         End If
@@ -832,7 +835,7 @@ Public Class Mackerel2
             .Columns(0).Width = 60
             .Columns(1).Width = 120
             .Columns(2).Width = 120
-            .Columns(0).Width = 100
+            .Columns(3).Width = 100
         End With
 
         DataGridView1.DataSource = dtx
@@ -1254,7 +1257,7 @@ Public Class Mackerel2
             .Columns(0).Width = 60
             .Columns(1).Width = 120
             .Columns(2).Width = 120
-            .Columns(0).Width = 100
+            .Columns(3).Width = 100
 
         End With
 
@@ -1382,8 +1385,9 @@ Public Class Mackerel2
             sSQL.Close()
 
 
-        Catch
-
+        Catch ex As Exception
+            sSQL.Close()
+            MsgBox(ex.Message)
 
         End Try
         showgriddata("nCounter Desc")
@@ -1435,7 +1439,7 @@ Public Class Mackerel2
             .Columns(0).Width = 60
             .Columns(1).Width = 120
             .Columns(2).Width = 120
-            .Columns(0).Width = 100
+            .Columns(3).Width = 100
         End With
 
         DataGridView1.DataSource = dtx

@@ -21,6 +21,7 @@ Public Class DatabaseTests
         Assert.Equal({"teacher", "pass1"}, {form.InputEmail.Text, form.InputPassword.Text})
         Assert.Equal("C:\Mackerel\Mackerel.accdb   3 Records", form.LblRecord.Text)
         Assert.Equal({"1 Malee Chaiyo 1103700000002", "2 Anan Arun 1103700000001", "3 Somchai Boonmee 1103700000003"}, Grid(form))
+        Assert.Equal("Malee", form.ComboBox1.SelectedValue)
     End Sub
 
     <Fact>

@@ -60,10 +60,7 @@ Module TestHelpers
     ''' <summary>The URL of the DMC stand-in (stubs/dmc) serving its students.tsv to user admin, password secret.</summary>
     Public Function Portal() As String
         If portalUrl Is Nothing Then
-            Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-            free.Start()
-            Dim port As Integer = CType(free.LocalEndpoint, Net.IPEndPoint).Port
-            free.Stop()
+            Dim port As Integer = FreePort()
             Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
             Dim server As Process = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" admin secret", Path.Combine(folder, "dmc.exe"), port, Path.Combine(folder, "students.tsv"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
             server.StandardOutput.ReadLine()
@@ -71,6 +68,31 @@ Module TestHelpers
             portalUrl = "http://127.0.0.1:" & port & "/"
         End If
         Return portalUrl
+    End Function
+
+    Private Function FreePort() As Integer
+        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        free.Start()
+        FreePort = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+        free.Stop()
+    End Function
+
+    ''' <summary>The URL of a web server on 127.0.0.1 that answers every request with that page.</summary>
+    Public Function Serve(html As String) As String
+        Dim url As String = "http://127.0.0.1:" & FreePort() & "/"
+        Dim server As New Net.HttpListener
+        server.Prefixes.Add(url)
+        server.Start()
+        Dim answer As New Threading.Thread(Sub()
+                                               Do
+                                                   Dim ctx As Net.HttpListenerContext = server.GetContext()
+                                                   Dim bytes() As Byte = Text.Encoding.UTF8.GetBytes(html)
+                                                   ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
+                                                   ctx.Response.Close()
+                                               Loop
+                                           End Sub) With {.IsBackground = True}
+        answer.Start()
+        Return url
     End Function
 
     ''' <summary>Opens the DMC stand-in in the form and logs in, as a person does.</summary>

@@ -20,6 +20,11 @@ Public Class WebTests
         form.TxtlastNameTh.Text = "รักเรียน"
         form.Button4.PerformClick()
         Assert.Equal("10002", PageValue(form, "studentNo"))
+
+        form.TextBox1.Text = Serve("<form><input id=""firstNameTh"" value=""""><input id=""lastNameTh"" value=""""></form>")
+        form.btnOpen.PerformClick()
+        form.Button4.PerformClick()
+        Assert.Equal("", PageValue(form, "firstNameTh"))
     End Sub
 
     <Fact>
