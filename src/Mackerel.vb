@@ -53,11 +53,11 @@ Public Class Mackerel
             UserRead.Close()
         End If
 
-        Dim MagkerelFileName As String = "C:\Mackerel\Mackerel.accdb"
-        If SchoolFlag And File.Exists(MagkerelFileName) Then
+        Dim MackerelFileName As String = "C:\Mackerel\Mackerel.accdb"
+        If SchoolFlag And File.Exists(MackerelFileName) Then
             Dim sql1 As String = "SELECT top 1 sch_id,sch_name FROM SchoolInformation order by sch_id"
 
-            Dim connstring As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MagkerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
+            Dim connstring As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MackerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
             Dim ds1 As DataSet = New DataSet
             Dim conn1 As OleDbConnection = New OleDbConnection(connstring)
             conn1.Open()
@@ -92,7 +92,7 @@ Public Class Mackerel
 
             Dim sql2 As String = "SELECT ID,firstNameTh,lastNameTh,cifNo FROM UpLoad ORDER BY ID"
 
-            Dim connstring2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MagkerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
+            Dim connstring2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MackerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
             Dim ds2 As DataSet = New DataSet
             Dim conn2 As OleDbConnection = New OleDbConnection(connstring2)
             conn2.Open()
@@ -104,20 +104,20 @@ Public Class Mackerel
             ' Clean up objects.
 
             Dim dt2 As DataTable = ds2.Tables("UpLoad")
-            LblRecord.Text = MagkerelFileName + "   " + dt2.Rows.Count.ToString() + " Records"
+            LblRecord.Text = MackerelFileName + "   " + dt2.Rows.Count.ToString() + " Records"
 
             dtx.Columns.Add("ID", Type.GetType("System.String"))
             dtx.Columns.Add("firstNameTh", Type.GetType("System.String"))
             dtx.Columns.Add("lastNameTh", Type.GetType("System.String"))
             dtx.Columns.Add("cifNo", Type.GetType("System.String"))
 
-            For Each rrr As DataRow In dt2.Rows
+            For Each row As DataRow In dt2.Rows
                 Dim rnew As DataRow
                 rnew = dtx.NewRow()
-                rnew.Item("ID") = rrr.Item("ID").ToString()
-                rnew.Item("firstNameTh") = rrr.Item("firstNameTh").ToString()
-                rnew.Item("lastNameTh") = rrr.Item("lastNameTh").ToString()
-                rnew.Item("cifNo") = rrr.Item("cifNo").ToString()
+                rnew.Item("ID") = row.Item("ID").ToString()
+                rnew.Item("firstNameTh") = row.Item("firstNameTh").ToString()
+                rnew.Item("lastNameTh") = row.Item("lastNameTh").ToString()
+                rnew.Item("cifNo") = row.Item("cifNo").ToString()
 
                 dtx.Rows.Add(rnew)
             Next

@@ -4,7 +4,7 @@ Imports System.Data.OleDb
 Public Class Mackerel2
 
     Dim dtx As New DataTable
-    Private Sub Mackerel_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Mackerel2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         WebBrowser1.ScriptErrorsSuppressed = True
 
@@ -53,11 +53,11 @@ Public Class Mackerel2
             UserRead.Close()
         End If
 
-        Dim MagkerelFileName As String = "C:\Mackerel\Mackerel.accdb"
-        If SchoolFlag And File.Exists(MagkerelFileName) Then
+        Dim MackerelFileName As String = "C:\Mackerel\Mackerel.accdb"
+        If SchoolFlag And File.Exists(MackerelFileName) Then
             Dim sql1 As String = "SELECT top 1 sch_id,sch_name FROM SchoolInformation order by sch_id"
 
-            Dim connstring As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MagkerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
+            Dim connstring As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MackerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
             Dim ds1 As DataSet = New DataSet
             Dim conn1 As OleDbConnection = New OleDbConnection(connstring)
             conn1.Open()
@@ -92,7 +92,7 @@ Public Class Mackerel2
 
             Dim sql2 As String = "SELECT ID,firstName,lastName,PIN FROM Download ORDER BY ID"
 
-            Dim connstring2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MagkerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
+            Dim connstring2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MackerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
             Dim ds2 As DataSet = New DataSet
             Dim conn2 As OleDbConnection = New OleDbConnection(connstring2)
             conn2.Open()
@@ -104,20 +104,20 @@ Public Class Mackerel2
             ' Clean up objects.
 
             Dim dt2 As DataTable = ds2.Tables("UpLoad")
-            LblRecord.Text = MagkerelFileName + "   " + dt2.Rows.Count.ToString() + " Records"
+            LblRecord.Text = MackerelFileName + "   " + dt2.Rows.Count.ToString() + " Records"
 
             dtx.Columns.Add("ID", Type.GetType("System.String"))
             dtx.Columns.Add("firstName", Type.GetType("System.String"))
             dtx.Columns.Add("lastName", Type.GetType("System.String"))
             dtx.Columns.Add("PIN", Type.GetType("System.String"))
 
-            For Each rrr As DataRow In dt2.Rows
+            For Each row As DataRow In dt2.Rows
                 Dim rnew As DataRow
                 rnew = dtx.NewRow()
-                rnew.Item("ID") = rrr.Item("ID").ToString()
-                rnew.Item("firstName") = rrr.Item("firstName").ToString()
-                rnew.Item("lastName") = rrr.Item("lastName").ToString()
-                rnew.Item("PIN") = rrr.Item("PIN").ToString()
+                rnew.Item("ID") = row.Item("ID").ToString()
+                rnew.Item("firstName") = row.Item("firstName").ToString()
+                rnew.Item("lastName") = row.Item("lastName").ToString()
+                rnew.Item("PIN") = row.Item("PIN").ToString()
 
                 dtx.Rows.Add(rnew)
             Next
@@ -473,8 +473,8 @@ Public Class Mackerel2
         If ExistID("firstNameEn") Then stEng_FName = WebBrowser1.Document.GetElementById("firstNameEn").GetAttribute("Value").ToString.Trim
 
 
-        Dim stBirh_Day As String = ""
-        If ExistID("birthDate") Then stBirh_Day = WebBrowser1.Document.GetElementById("birthDate").GetAttribute("Value").ToString.Trim
+        Dim stBirth_Day As String = ""
+        If ExistID("birthDate") Then stBirth_Day = WebBrowser1.Document.GetElementById("birthDate").GetAttribute("Value").ToString.Trim
 
         Dim stBirth_Prv As String = ""
         If ExistID("birthProvinceCode") Then stBirth_Prv = WebBrowser1.Document.GetElementById("birthProvinceCode").GetAttribute("Value").ToString.Trim
@@ -585,8 +585,8 @@ Public Class Mackerel2
         Dim objectStatus As String = ""
         If ExistID("objectStatus") Then objectStatus = WebBrowser1.Document.GetElementById("objectStatus").GetAttribute("Value").ToString.Trim
 
-        Dim mariage_Status As String = ""
-        If ExistID("marriageStatusCode") Then mariage_Status = WebBrowser1.Document.GetElementById("marriageStatusCode").GetAttribute("Value").ToString.Trim
+        Dim marriage_Status As String = ""
+        If ExistID("marriageStatusCode") Then marriage_Status = WebBrowser1.Document.GetElementById("marriageStatusCode").GetAttribute("Value").ToString.Trim
         Dim defor_Code As String = ""
         If ExistID("deformityCode") Then defor_Code = WebBrowser1.Document.GetElementById("deformityCode").GetAttribute("Value").ToString.Trim
 
@@ -625,7 +625,7 @@ Public Class Mackerel2
         nation_Code = DMCConvertNationCode(nation_Code)
         race_Code = DMCConvertRaceCode(race_Code)
         rel_Code = DMCConvertReligionCode(rel_Code)
-        mariage_Status = DMCConvertMarriageStatusCode(mariage_Status)
+        marriage_Status = DMCConvertMarriageStatusCode(marriage_Status)
 
         defor_Code = DMCConvertDeformityCode(defor_Code)
         Goto_School = DMCConvertJourneyTypeCode(Goto_School)
@@ -650,13 +650,13 @@ Public Class Mackerel2
 
             If exLoad.Tables("ExLoad").Rows.Count > 0 Then
                 ' found update it
-                Dim sSQL As New OleDbConnection
+                Dim sConn As New OleDbConnection
                 Dim sCMD As New OleDbCommand
 
-                sSQL = New OleDbConnection(connstring)
+                sConn = New OleDbConnection(connstring)
                 Try
-                    sSQL.Open()
-                    sCMD.Connection = sSQL
+                    sConn.Open()
+                    sCMD.Connection = sConn
                     sCMD.CommandText = "Update DownLoad set ID = @p1,firstName = @p2,lastName = @p3 where PIN = @p4"
                     sCMD.Parameters.Clear()
 
@@ -666,20 +666,20 @@ Public Class Mackerel2
                     sCMD.Parameters.AddWithValue("@p4", CStr(stPIN.Trim))
 
                     sCMD.ExecuteNonQuery()
-                    sSQL.Close()
+                    sConn.Close()
                 Catch ex As Exception
-                    sSQL.Close()
+                    sConn.Close()
                     MsgBox(ex.Message)
                 End Try
             Else
                 ' no found insert it
-                Dim sSQL As New OleDbConnection
+                Dim sConn As New OleDbConnection
                 Dim sCMD As New OleDbCommand
 
-                sSQL = New OleDbConnection(connstring)
+                sConn = New OleDbConnection(connstring)
                 Try
-                    sSQL.Open()
-                    sCMD.Connection = sSQL
+                    sConn.Open()
+                    sCMD.Connection = sConn
                     sCMD.CommandText = "INSERT INTO DownLoad ( ID,firstName,lastName,PIN ) VALUES (@p1, @p2, @p3, @p4 )"
                     sCMD.Parameters.Clear()
 
@@ -689,27 +689,27 @@ Public Class Mackerel2
                     sCMD.Parameters.AddWithValue("@p3", CStr(stLastName.Trim))
                     sCMD.Parameters.AddWithValue("@p4", CStr(stPIN.Trim))
                     sCMD.ExecuteNonQuery()
-                    sSQL.Close()
+                    sConn.Close()
                 Catch ex As Exception
-                    sSQL.Close()
+                    sConn.Close()
                     MsgBox(ex.Message)
                 End Try
 
             End If
             Dim titleName As String = ""
-            Dim EngLname As String = ""
-            Dim EngRname As String = ""
-            Dim ProveName As String = ""
-            Dim fach_name As String = ""
-            Dim m_name As String = ""
+            Dim fatherName As String = ""
+            Dim psProvinceName As String = ""
+            Dim birthProvinceName As String = ""
+            Dim parentName As String = ""
+            Dim motherName As String = ""
             Dim sexcode As String = ""
 
-            Dim sSQL2 As New OleDbConnection
+            Dim sConn2 As New OleDbConnection
             Dim sCMD2 As New OleDbCommand
-            sSQL2 = New OleDbConnection(connstring)
+            sConn2 = New OleDbConnection(connstring)
             Try
-                sSQL2.Open()
-                sCMD2.Connection = sSQL2
+                sConn2.Open()
+                sCMD2.Connection = sConn2
                 titleName = ""
                 Select Case stTitle
                     Case "001"
@@ -722,11 +722,11 @@ Public Class Mackerel2
                         titleName = "นางสาว"
                     Case Else
                 End Select
-                ProveName = provincecode2name(stBirth_Prv)
-                EngRname = provincecode2name(psProvince)
-                EngLname = FzName.Trim + "  " + FsName.Trim
-                m_name = MzName.Trim + "  " + MsName.Trim
-                fach_name = PzName.Trim + "  " + PsName.Trim
+                birthProvinceName = provincecode2name(stBirth_Prv)
+                psProvinceName = provincecode2name(psProvince)
+                fatherName = FzName.Trim + "  " + FsName.Trim
+                motherName = MzName.Trim + "  " + MsName.Trim
+                parentName = PzName.Trim + "  " + PsName.Trim
 
                 If stGender = "M" Then
                     sexcode = "1"
@@ -737,16 +737,16 @@ Public Class Mackerel2
                 sCMD2.Parameters.Clear()
 
                 sCMD2.Parameters.AddWithValue("@p1", CStr(stClassrm.Trim))
-                sCMD2.Parameters.AddWithValue("@p2", CStr(stBirh_Day.Trim))
+                sCMD2.Parameters.AddWithValue("@p2", CStr(stBirth_Day.Trim))
                 sCMD2.Parameters.AddWithValue("@p3", CStr(stEng_FName.Trim))
                 sCMD2.Parameters.AddWithValue("@p4", CStr(stEng_LName.Trim))
                 sCMD2.Parameters.AddWithValue("@p5", CStr(titleName.Trim))
-                sCMD2.Parameters.AddWithValue("@p6", CStr(ProveName.Trim))
+                sCMD2.Parameters.AddWithValue("@p6", CStr(birthProvinceName.Trim))
                 sCMD2.Parameters.AddWithValue("@p7", CStr(blood_Code.Trim))
                 sCMD2.Parameters.AddWithValue("@p8", CStr(nation_Code.Trim))
                 sCMD2.Parameters.AddWithValue("@p9", CStr(race_Code.Trim))
                 sCMD2.Parameters.AddWithValue("@p10", CStr(rel_Code.Trim))
-                sCMD2.Parameters.AddWithValue("@p11", CStr(mariage_Status.Trim))
+                sCMD2.Parameters.AddWithValue("@p11", CStr(marriage_Status.Trim))
                 sCMD2.Parameters.AddWithValue("@p12", CStr(defor_Code.Trim))
                 sCMD2.Parameters.AddWithValue("@p13", CStr(Goto_School.Trim))
                 sCMD2.Parameters.AddWithValue("@p14", CStr(Afam_rela.Trim))
@@ -755,24 +755,24 @@ Public Class Mackerel2
                 sCMD2.Parameters.AddWithValue("@p17", CStr(psMoo.Trim))
                 sCMD2.Parameters.AddWithValue("@p18", CStr(psStreet.Trim))
 
-                sCMD2.Parameters.AddWithValue("@p19", CStr(EngRname.Trim))
+                sCMD2.Parameters.AddWithValue("@p19", CStr(psProvinceName.Trim))
                 sCMD2.Parameters.AddWithValue("@p20", CStr(""))
                 sCMD2.Parameters.AddWithValue("@p21", CStr(""))
                 sCMD2.Parameters.AddWithValue("@p22", CStr(psPostalCode.Trim))
                 sCMD2.Parameters.AddWithValue("@p23", CStr(psTelNo.Trim))
 
                 sCMD2.Parameters.AddWithValue("@p24", CStr(Std_Email.Trim))
-                sCMD2.Parameters.AddWithValue("@p25", CStr(EngLname.Trim))
+                sCMD2.Parameters.AddWithValue("@p25", CStr(fatherName.Trim))
                 sCMD2.Parameters.AddWithValue("@p26", CStr(FPIN.Trim))
                 sCMD2.Parameters.AddWithValue("@p27", CStr(Fincome.Trim))
                 sCMD2.Parameters.AddWithValue("@p28", CStr(FTel.Trim))
 
-                sCMD2.Parameters.AddWithValue("@p29", CStr(m_name.Trim))
+                sCMD2.Parameters.AddWithValue("@p29", CStr(motherName.Trim))
                 sCMD2.Parameters.AddWithValue("@p30", CStr(MPIN.Trim))
                 sCMD2.Parameters.AddWithValue("@p31", CStr(Mincome.Trim))
                 sCMD2.Parameters.AddWithValue("@p32", CStr(MTel.Trim))
 
-                sCMD2.Parameters.AddWithValue("@p33", CStr(fach_name.Trim))
+                sCMD2.Parameters.AddWithValue("@p33", CStr(parentName.Trim))
                 sCMD2.Parameters.AddWithValue("@p34", CStr(PPIN.Trim))
                 sCMD2.Parameters.AddWithValue("@p35", CStr(Aincome.Trim))
                 sCMD2.Parameters.AddWithValue("@p36", CStr(ATel.Trim))
@@ -786,20 +786,20 @@ Public Class Mackerel2
                 sCMD2.Parameters.AddWithValue("@p0", CStr(stID.Trim))
 
                 sCMD2.ExecuteNonQuery()
-                sSQL2.Close()
+                sConn2.Close()
             Catch ex As Exception
-                sSQL2.Close()
+                sConn2.Close()
                 MsgBox(ex.Message)
             End Try
         End If
 
-        Dim sortstr As String = "SELECT ID,firstName,lastName,PIN FROM DownLoad ORDER BY nCounter Desc"
+        Dim listSql As String = "SELECT ID,firstName,lastName,PIN FROM DownLoad ORDER BY nCounter Desc"
 
         Dim ds As DataSet = New DataSet
         Dim conn As OleDbConnection = New OleDbConnection(connstring)
         conn.Open()
 
-        Dim comm As OleDbCommand = New OleDbCommand(sortstr, conn)
+        Dim comm As OleDbCommand = New OleDbCommand(listSql, conn)
         Dim da As OleDbDataAdapter = New OleDbDataAdapter(comm)
         da.Fill(ds, "DownLoad")
         conn.Close()
@@ -813,13 +813,13 @@ Public Class Mackerel2
         dtx.Columns.Add("lastName", Type.GetType("System.String"))
         dtx.Columns.Add("PIN", Type.GetType("System.String"))
 
-        For Each rrr As DataRow In dt.Rows
+        For Each row As DataRow In dt.Rows
             Dim rnew As DataRow
             rnew = dtx.NewRow()
-            rnew.Item("ID") = rrr.Item("ID")
-            rnew.Item("firstName") = rrr.Item("firstName")
-            rnew.Item("lastName") = rrr.Item("lastName")
-            rnew.Item("PIN") = rrr.Item("PIN")
+            rnew.Item("ID") = row.Item("ID")
+            rnew.Item("firstName") = row.Item("firstName")
+            rnew.Item("lastName") = row.Item("lastName")
+            rnew.Item("PIN") = row.Item("PIN")
 
             dtx.Rows.Add(rnew)
         Next
@@ -1367,26 +1367,26 @@ Public Class Mackerel2
     End Sub
 
     Private Sub DeleteBtn_Click(sender As System.Object, e As System.EventArgs) Handles DeleteBtn.Click
-        Dim fn1 As String = "C:\Mackerel\Mackerel.accdb"
+        Dim fileName As String = "C:\Mackerel\Mackerel.accdb"
 
 
-        Dim xstr As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + fn1
-        xstr += ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
+        Dim connstring As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + fileName
+        connstring += ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
 
-        Dim sSQL As OleDbConnection
+        Dim sConn As OleDbConnection
         Dim sCMD As OleDbCommand
 
         Try
 
-            sSQL = New OleDbConnection(xstr)
-            sSQL.Open()
-            sCMD = New OleDbCommand("Delete from download", sSQL)
+            sConn = New OleDbConnection(connstring)
+            sConn.Open()
+            sCMD = New OleDbCommand("Delete from download", sConn)
             sCMD.ExecuteNonQuery()
-            sSQL.Close()
+            sConn.Close()
 
 
         Catch ex As Exception
-            sSQL.Close()
+            sConn.Close()
             MsgBox(ex.Message)
 
         End Try
@@ -1417,13 +1417,13 @@ Public Class Mackerel2
         dtx.Columns.Add("lastName", Type.GetType("System.String"))
         dtx.Columns.Add("PIN", Type.GetType("System.String"))
 
-        For Each rrr As DataRow In dt.Rows
+        For Each row As DataRow In dt.Rows
             Dim rnew As DataRow
             rnew = dtx.NewRow()
-            rnew.Item("ID") = rrr.Item("ID")
-            rnew.Item("firstName") = rrr.Item("firstName")
-            rnew.Item("lastName") = rrr.Item("lastName")
-            rnew.Item("PIN") = rrr.Item("PIN")
+            rnew.Item("ID") = row.Item("ID")
+            rnew.Item("firstName") = row.Item("firstName")
+            rnew.Item("lastName") = row.Item("lastName")
+            rnew.Item("PIN") = row.Item("PIN")
 
             dtx.Rows.Add(rnew)
         Next
