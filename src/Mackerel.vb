@@ -92,9 +92,8 @@ Public Class Mackerel
 
             Dim sql2 As String = "SELECT ID,firstNameTh,lastNameTh,cifNo FROM UpLoad ORDER BY ID"
 
-            Dim connstring2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MackerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
             Dim ds2 As DataSet = New DataSet
-            Dim conn2 As OleDbConnection = New OleDbConnection(connstring2)
+            Dim conn2 As OleDbConnection = New OleDbConnection(connstring)
             conn2.Open()
 
             Dim comm2 As OleDbCommand = New OleDbCommand(sql2, conn2)
@@ -155,7 +154,7 @@ Public Class Mackerel
 
     Private Sub btnSubmit_Click(sender As System.Object, e As System.EventArgs) Handles btnSubmit.Click
         Dim UserFileName As String = "C:\Mackerel\MackerelUser.txt"
-        If File.Exists(UserFileName) Then File.Delete((UserFileName))
+        If File.Exists(UserFileName) Then File.Delete(UserFileName)
         Dim substr As StreamWriter = New StreamWriter(UserFileName)
         substr.WriteLine(InputEmail.Text().ToString().Trim())
         substr.WriteLine(InputPassword.Text().ToString().Trim())
@@ -251,8 +250,6 @@ Public Class Mackerel
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        Dim nID As Integer = ComboBox1.SelectedIndex
-        Dim st As Object = ComboBox1.SelectedItem
         TextID.Text = ComboBox1.Text.ToString
         showdataone(TextID.Text)
 

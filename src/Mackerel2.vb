@@ -92,9 +92,8 @@ Public Class Mackerel2
 
             Dim sql2 As String = "SELECT ID,firstName,lastName,PIN FROM Download ORDER BY ID"
 
-            Dim connstring2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + MackerelFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Persist Security Info=False"
             Dim ds2 As DataSet = New DataSet
-            Dim conn2 As OleDbConnection = New OleDbConnection(connstring2)
+            Dim conn2 As OleDbConnection = New OleDbConnection(connstring)
             conn2.Open()
 
             Dim comm2 As OleDbCommand = New OleDbCommand(sql2, conn2)
@@ -155,7 +154,7 @@ Public Class Mackerel2
 
     Private Sub btnSubmit_Click(sender As System.Object, e As System.EventArgs) Handles btnSubmit.Click
         Dim UserFileName As String = "C:\Mackerel\MackerelUser.txt"
-        If File.Exists(UserFileName) Then File.Delete((UserFileName))
+        If File.Exists(UserFileName) Then File.Delete(UserFileName)
         Dim substr As StreamWriter = New StreamWriter(UserFileName)
         substr.WriteLine(InputEmail.Text().ToString().Trim())
         substr.WriteLine(InputPassword.Text().ToString().Trim())
@@ -251,8 +250,6 @@ Public Class Mackerel2
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        Dim nID As Integer = ComboBox1.SelectedIndex
-        Dim st As Object = ComboBox1.SelectedItem
         TextID.Text = ComboBox1.Text.ToString
 
     End Sub
@@ -650,10 +647,8 @@ Public Class Mackerel2
 
             If exLoad.Tables("ExLoad").Rows.Count > 0 Then
                 ' found update it
-                Dim sConn As New OleDbConnection
+                Dim sConn As New OleDbConnection(connstring)
                 Dim sCMD As New OleDbCommand
-
-                sConn = New OleDbConnection(connstring)
                 Try
                     sConn.Open()
                     sCMD.Connection = sConn
@@ -673,10 +668,8 @@ Public Class Mackerel2
                 End Try
             Else
                 ' no found insert it
-                Dim sConn As New OleDbConnection
+                Dim sConn As New OleDbConnection(connstring)
                 Dim sCMD As New OleDbCommand
-
-                sConn = New OleDbConnection(connstring)
                 Try
                     sConn.Open()
                     sCMD.Connection = sConn
@@ -704,13 +697,11 @@ Public Class Mackerel2
             Dim motherName As String = ""
             Dim sexcode As String = ""
 
-            Dim sConn2 As New OleDbConnection
+            Dim sConn2 As New OleDbConnection(connstring)
             Dim sCMD2 As New OleDbCommand
-            sConn2 = New OleDbConnection(connstring)
             Try
                 sConn2.Open()
                 sCMD2.Connection = sConn2
-                titleName = ""
                 Select Case stTitle
                     Case "001"
                         titleName = "เด็กชาย"
@@ -1240,8 +1231,7 @@ Public Class Mackerel2
 
 
     Private Sub ReadDataR_Click(sender As System.Object, e As System.EventArgs) Handles ReadDataR.Click
-        Dim studentDS As New DataSet()
-        studentDS = CreateDataSet()
+        Dim studentDS As DataSet = CreateDataSet()
 
         DataGridViewR.DataSource = studentDS.Tables("Student")
 
@@ -1298,7 +1288,7 @@ Public Class Mackerel2
         ByVal columnName As String)
 
         ' Create the column.
-        Dim column As DataColumn = table.Columns.Add(columnName, Type.GetType(columnType))
+        table.Columns.Add(columnName, Type.GetType(columnType))
 
     End Sub
 
