@@ -156,13 +156,13 @@ Public Class Mackerel
         Dim UserFileName As String = "C:\Mackerel\MackerelUser.txt"
         If File.Exists(UserFileName) Then File.Delete(UserFileName)
         Dim substr As StreamWriter = New StreamWriter(UserFileName)
-        substr.WriteLine(InputEmail.Text().ToString().Trim())
-        substr.WriteLine(InputPassword.Text().ToString().Trim())
+        substr.WriteLine(InputEmail.Text.Trim())
+        substr.WriteLine(InputPassword.Text.Trim())
         substr.Close()
 
         If ExistID("inputEmail") And ExistID("inputPassword") Then
-            WebBrowser1.Document.GetElementById("inputEmail").InnerText = InputEmail.Text.ToString.Trim
-            WebBrowser1.Document.GetElementById("inputPassword").InnerText = InputPassword.Text.ToString.Trim
+            WebBrowser1.Document.GetElementById("inputEmail").InnerText = InputEmail.Text.Trim
+            WebBrowser1.Document.GetElementById("inputPassword").InnerText = InputPassword.Text.Trim
             WebBrowser1.Document.GetElementById("btnSubmit").InvokeMember("click")
         End If
 
@@ -250,7 +250,7 @@ Public Class Mackerel
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        TextID.Text = ComboBox1.Text.ToString
+        TextID.Text = ComboBox1.Text
         showdataone(TextID.Text)
 
     End Sub
@@ -317,7 +317,7 @@ Public Class Mackerel
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         ' ค้นหาหมายเลข
         If ExistID("studentNo") And ExistID("action") Then
-            WebBrowser1.Document.GetElementById("studentNo").InnerText = TextID.Text.ToString.Trim
+            WebBrowser1.Document.GetElementById("studentNo").InnerText = TextID.Text.Trim
             WebBrowser1.Document.GetElementById("action").InvokeMember("click")
         End If
 
@@ -349,12 +349,12 @@ Public Class Mackerel
                 Dim dt As DataTable = ds.Tables("UpLoad")
                 Dim dr As DataRow = dt.Rows(0)
 
-                If ExistID("studentNo") Then WebBrowser1.Document.GetElementById("studentNo").SetAttribute("Value", TextID.Text.ToString.Trim)
-                If ExistID("firstNameTh") Then WebBrowser1.Document.GetElementById("firstNameTh").SetAttribute("Value", TxtfirstNameTh.Text.ToString.Trim)
-                If ExistID("lastNameTh") Then WebBrowser1.Document.GetElementById("lastNameTh").SetAttribute("Value", TxtlastNameTh.Text.ToString.Trim)
+                If ExistID("studentNo") Then WebBrowser1.Document.GetElementById("studentNo").SetAttribute("Value", TextID.Text.Trim)
+                If ExistID("firstNameTh") Then WebBrowser1.Document.GetElementById("firstNameTh").SetAttribute("Value", TxtfirstNameTh.Text.Trim)
+                If ExistID("lastNameTh") Then WebBrowser1.Document.GetElementById("lastNameTh").SetAttribute("Value", TxtlastNameTh.Text.Trim)
                 If ExistID("levelDtlCode") Then WebBrowser1.Document.GetElementById("levelDtlCode").SetAttribute("Value", dr.Item("levelDtlCode").ToString.Trim)
                 If ExistID("classroom") Then WebBrowser1.Document.GetElementById("classroom").SetAttribute("Value", dr.Item("classroom").ToString.Trim)
-                If ExistID("cifNo") Then WebBrowser1.Document.GetElementById("cifNo").SetAttribute("Value", TxtcifNo.Text.ToString.Trim)
+                If ExistID("cifNo") Then WebBrowser1.Document.GetElementById("cifNo").SetAttribute("Value", TxtcifNo.Text.Trim)
                 If ExistID("cifType") Then WebBrowser1.Document.GetElementById("cifType").SetAttribute("Value", dr.Item("cifType").ToString.Trim)
 
                 If ExistID("studentTypeCode") Then WebBrowser1.Document.GetElementById("studentTypeCode").SetAttribute("Value", dr.Item("studentTypeCode").ToString.Trim)
@@ -382,17 +382,17 @@ Public Class Mackerel
 
                 If ExistID("telNo") Then WebBrowser1.Document.GetElementById("telNo").SetAttribute("Value", dr.Item("telNo").ToString.Trim)
 
-                If ExistID("fatherFirstNameTh") Then WebBrowser1.Document.GetElementById("fatherFirstNameTh").SetAttribute("Value", TxtfatherFirstNameTh.Text.ToString.Trim)
-                If ExistID("fatherLastNameTh") Then WebBrowser1.Document.GetElementById("fatherLastNameTh").SetAttribute("Value", TxtfatherLastNameTh.Text.ToString.Trim)
-                If ExistID("fatherCifNo") Then WebBrowser1.Document.GetElementById("fatherCifNo").SetAttribute("Value", TxtfatherCifNo.Text.ToString.Trim)
+                If ExistID("fatherFirstNameTh") Then WebBrowser1.Document.GetElementById("fatherFirstNameTh").SetAttribute("Value", TxtfatherFirstNameTh.Text.Trim)
+                If ExistID("fatherLastNameTh") Then WebBrowser1.Document.GetElementById("fatherLastNameTh").SetAttribute("Value", TxtfatherLastNameTh.Text.Trim)
+                If ExistID("fatherCifNo") Then WebBrowser1.Document.GetElementById("fatherCifNo").SetAttribute("Value", TxtfatherCifNo.Text.Trim)
 
-                If ExistID("motherFirstNameTh") Then WebBrowser1.Document.GetElementById("motherFirstNameTh").SetAttribute("Value", TxtmotherFirstNameTh.Text.ToString.Trim)
-                If ExistID("motherLastNameTh") Then WebBrowser1.Document.GetElementById("motherLastNameTh").SetAttribute("Value", TxtmotherLastNameTh.Text.ToString.Trim)
-                If ExistID("motherCifNo") Then WebBrowser1.Document.GetElementById("motherCifNo").SetAttribute("Value", txtmotherCifNo.Text.ToString.Trim)
+                If ExistID("motherFirstNameTh") Then WebBrowser1.Document.GetElementById("motherFirstNameTh").SetAttribute("Value", TxtmotherFirstNameTh.Text.Trim)
+                If ExistID("motherLastNameTh") Then WebBrowser1.Document.GetElementById("motherLastNameTh").SetAttribute("Value", TxtmotherLastNameTh.Text.Trim)
+                If ExistID("motherCifNo") Then WebBrowser1.Document.GetElementById("motherCifNo").SetAttribute("Value", txtmotherCifNo.Text.Trim)
 
-                If ExistID("parentFirstNameTh") Then WebBrowser1.Document.GetElementById("parentFirstNameTh").SetAttribute("Value", TxtparentFirstNameTh.Text.ToString.Trim)
-                If ExistID("parentLastNameTh") Then WebBrowser1.Document.GetElementById("parentLastNameTh").SetAttribute("Value", TxtparentLastNameTh.Text.ToString.Trim)
-                If ExistID("parentCifNo") Then WebBrowser1.Document.GetElementById("parentCifNo").SetAttribute("Value", TxtparentCifNo.Text.ToString.Trim)
+                If ExistID("parentFirstNameTh") Then WebBrowser1.Document.GetElementById("parentFirstNameTh").SetAttribute("Value", TxtparentFirstNameTh.Text.Trim)
+                If ExistID("parentLastNameTh") Then WebBrowser1.Document.GetElementById("parentLastNameTh").SetAttribute("Value", TxtparentLastNameTh.Text.Trim)
+                If ExistID("parentCifNo") Then WebBrowser1.Document.GetElementById("parentCifNo").SetAttribute("Value", TxtparentCifNo.Text.Trim)
 
                 If ExistID("fatherCifType") Then WebBrowser1.Document.GetElementById("fatherCifType").SetAttribute("Value", dr.Item("fatherCifType").ToString.Trim)
                 If ExistID("fatherSalary") Then WebBrowser1.Document.GetElementById("fatherSalary").SetAttribute("Value", dr.Item("fatherSalary").ToString.Trim)

@@ -156,13 +156,13 @@ Public Class Mackerel2
         Dim UserFileName As String = "C:\Mackerel\MackerelUser.txt"
         If File.Exists(UserFileName) Then File.Delete(UserFileName)
         Dim substr As StreamWriter = New StreamWriter(UserFileName)
-        substr.WriteLine(InputEmail.Text().ToString().Trim())
-        substr.WriteLine(InputPassword.Text().ToString().Trim())
+        substr.WriteLine(InputEmail.Text.Trim())
+        substr.WriteLine(InputPassword.Text.Trim())
         substr.Close()
 
         If ExistID("inputEmail") And ExistID("inputPassword") Then
-            WebBrowser1.Document.GetElementById("inputEmail").InnerText = InputEmail.Text.ToString.Trim
-            WebBrowser1.Document.GetElementById("inputPassword").InnerText = InputPassword.Text.ToString.Trim
+            WebBrowser1.Document.GetElementById("inputEmail").InnerText = InputEmail.Text.Trim
+            WebBrowser1.Document.GetElementById("inputPassword").InnerText = InputPassword.Text.Trim
             WebBrowser1.Document.GetElementById("btnSubmit").InvokeMember("click")
         End If
 
@@ -250,7 +250,7 @@ Public Class Mackerel2
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        TextID.Text = ComboBox1.Text.ToString
+        TextID.Text = ComboBox1.Text
 
     End Sub
 
@@ -316,7 +316,7 @@ Public Class Mackerel2
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         ' ค้นหาหมายเลข
         If ExistID("studentNo") And ExistID("action") Then
-            WebBrowser1.Document.GetElementById("studentNo").InnerText = TextID.Text.ToString.Trim
+            WebBrowser1.Document.GetElementById("studentNo").InnerText = TextID.Text.Trim
             WebBrowser1.Document.GetElementById("action").InvokeMember("click")
         End If
 
@@ -326,8 +326,8 @@ Public Class Mackerel2
     Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
         'ค้นหาชื่อ-นามสกุล
         If ExistID("firstNameTh") And ExistID("lastNameTh") And ExistID("action") Then
-            WebBrowser1.Document.GetElementById("firstNameTh").InnerText = TxtfirstNameTh.Text.ToString.Trim
-            WebBrowser1.Document.GetElementById("lastNameTh").InnerText = TxtlastNameTh.Text.ToString.Trim
+            WebBrowser1.Document.GetElementById("firstNameTh").InnerText = TxtfirstNameTh.Text.Trim
+            WebBrowser1.Document.GetElementById("lastNameTh").InnerText = TxtlastNameTh.Text.Trim
             WebBrowser1.Document.GetElementById("action").InvokeMember("click")
         End If
 
@@ -359,12 +359,12 @@ Public Class Mackerel2
                 Dim dt As DataTable = ds.Tables("UpLoad")
                 Dim dr As DataRow = dt.Rows(0)
 
-                If ExistID("studentNo") Then WebBrowser1.Document.GetElementById("studentNo").SetAttribute("Value", TextID.Text.ToString.Trim)
-                If ExistID("firstNameTh") Then WebBrowser1.Document.GetElementById("firstNameTh").SetAttribute("Value", TxtfirstNameTh.Text.ToString.Trim)
-                If ExistID("lastNameTh") Then WebBrowser1.Document.GetElementById("lastNameTh").SetAttribute("Value", TxtlastNameTh.Text.ToString.Trim)
+                If ExistID("studentNo") Then WebBrowser1.Document.GetElementById("studentNo").SetAttribute("Value", TextID.Text.Trim)
+                If ExistID("firstNameTh") Then WebBrowser1.Document.GetElementById("firstNameTh").SetAttribute("Value", TxtfirstNameTh.Text.Trim)
+                If ExistID("lastNameTh") Then WebBrowser1.Document.GetElementById("lastNameTh").SetAttribute("Value", TxtlastNameTh.Text.Trim)
                 If ExistID("levelDtlCode") Then WebBrowser1.Document.GetElementById("levelDtlCode").SetAttribute("Value", dr.Item("levelDtlCode").ToString.Trim)
                 If ExistID("classroom") Then WebBrowser1.Document.GetElementById("classroom").SetAttribute("Value", dr.Item("classroom").ToString.Trim)
-                If ExistID("cifNo") Then WebBrowser1.Document.GetElementById("cifNo").SetAttribute("Value", TxtcifNo.Text.ToString.Trim)
+                If ExistID("cifNo") Then WebBrowser1.Document.GetElementById("cifNo").SetAttribute("Value", TxtcifNo.Text.Trim)
                 If ExistID("cifType") Then WebBrowser1.Document.GetElementById("cifType").SetAttribute("Value", dr.Item("cifType").ToString.Trim)
 
                 If ExistID("studentTypeCode") Then WebBrowser1.Document.GetElementById("studentTypeCode").SetAttribute("Value", dr.Item("studentTypeCode").ToString.Trim)
@@ -392,17 +392,17 @@ Public Class Mackerel2
 
                 If ExistID("telNo") Then WebBrowser1.Document.GetElementById("telNo").SetAttribute("Value", dr.Item("telNo").ToString.Trim)
 
-                If ExistID("fatherFirstNameTh") Then WebBrowser1.Document.GetElementById("fatherFirstNameTh").SetAttribute("Value", TxtfatherFirstNameTh.Text.ToString.Trim)
-                If ExistID("fatherLastNameTh") Then WebBrowser1.Document.GetElementById("fatherLastNameTh").SetAttribute("Value", TxtfatherLastNameTh.Text.ToString.Trim)
-                If ExistID("fatherCifNo") Then WebBrowser1.Document.GetElementById("fatherCifNo").SetAttribute("Value", TxtfatherCifNo.Text.ToString.Trim)
+                If ExistID("fatherFirstNameTh") Then WebBrowser1.Document.GetElementById("fatherFirstNameTh").SetAttribute("Value", TxtfatherFirstNameTh.Text.Trim)
+                If ExistID("fatherLastNameTh") Then WebBrowser1.Document.GetElementById("fatherLastNameTh").SetAttribute("Value", TxtfatherLastNameTh.Text.Trim)
+                If ExistID("fatherCifNo") Then WebBrowser1.Document.GetElementById("fatherCifNo").SetAttribute("Value", TxtfatherCifNo.Text.Trim)
 
-                If ExistID("motherFirstNameTh") Then WebBrowser1.Document.GetElementById("motherFirstNameTh").SetAttribute("Value", TxtmotherFirstNameTh.Text.ToString.Trim)
-                If ExistID("motherLastNameTh") Then WebBrowser1.Document.GetElementById("motherLastNameTh").SetAttribute("Value", TxtmotherLastNameTh.Text.ToString.Trim)
-                If ExistID("motherCifNo") Then WebBrowser1.Document.GetElementById("motherCifNo").SetAttribute("Value", txtmotherCifNo.Text.ToString.Trim)
+                If ExistID("motherFirstNameTh") Then WebBrowser1.Document.GetElementById("motherFirstNameTh").SetAttribute("Value", TxtmotherFirstNameTh.Text.Trim)
+                If ExistID("motherLastNameTh") Then WebBrowser1.Document.GetElementById("motherLastNameTh").SetAttribute("Value", TxtmotherLastNameTh.Text.Trim)
+                If ExistID("motherCifNo") Then WebBrowser1.Document.GetElementById("motherCifNo").SetAttribute("Value", txtmotherCifNo.Text.Trim)
 
-                If ExistID("parentFirstNameTh") Then WebBrowser1.Document.GetElementById("parentFirstNameTh").SetAttribute("Value", TxtparentFirstNameTh.Text.ToString.Trim)
-                If ExistID("parentLastNameTh") Then WebBrowser1.Document.GetElementById("parentLastNameTh").SetAttribute("Value", TxtparentLastNameTh.Text.ToString.Trim)
-                If ExistID("parentCifNo") Then WebBrowser1.Document.GetElementById("parentCifNo").SetAttribute("Value", TxtparentCifNo.Text.ToString.Trim)
+                If ExistID("parentFirstNameTh") Then WebBrowser1.Document.GetElementById("parentFirstNameTh").SetAttribute("Value", TxtparentFirstNameTh.Text.Trim)
+                If ExistID("parentLastNameTh") Then WebBrowser1.Document.GetElementById("parentLastNameTh").SetAttribute("Value", TxtparentLastNameTh.Text.Trim)
+                If ExistID("parentCifNo") Then WebBrowser1.Document.GetElementById("parentCifNo").SetAttribute("Value", TxtparentCifNo.Text.Trim)
 
                 If ExistID("fatherCifType") Then WebBrowser1.Document.GetElementById("fatherCifType").SetAttribute("Value", dr.Item("fatherCifType").ToString.Trim)
                 If ExistID("fatherSalary") Then WebBrowser1.Document.GetElementById("fatherSalary").SetAttribute("Value", dr.Item("fatherSalary").ToString.Trim)
@@ -446,164 +446,164 @@ Public Class Mackerel2
     Private Sub ReadFromDMC_Click(sender As System.Object, e As System.EventArgs) Handles ReadFromDMC.Click
         ' อ่านคัด DMC ขึ้นคัดแสดงใน DataGridView 
         Dim stID As String = ""
-        If ExistID("studentNo") Then stID = WebBrowser1.Document.GetElementById("studentNo").GetAttribute("Value").ToString.Trim
+        If ExistID("studentNo") Then stID = WebBrowser1.Document.GetElementById("studentNo").GetAttribute("Value").Trim
 
         Dim stName As String = ""
-        If ExistID("firstNameTh") Then stName = WebBrowser1.Document.GetElementById("firstNameTh").GetAttribute("Value").ToString.Trim
+        If ExistID("firstNameTh") Then stName = WebBrowser1.Document.GetElementById("firstNameTh").GetAttribute("Value").Trim
 
         Dim stLastName As String = ""
-        If ExistID("lastNameTh") Then stLastName = WebBrowser1.Document.GetElementById("lastNameTh").GetAttribute("Value").ToString.Trim
+        If ExistID("lastNameTh") Then stLastName = WebBrowser1.Document.GetElementById("lastNameTh").GetAttribute("Value").Trim
 
         Dim stPIN As String = ""
-        If ExistID("cifNo") Then stPIN = WebBrowser1.Document.GetElementById("cifNo").GetAttribute("Value").ToString.Trim
+        If ExistID("cifNo") Then stPIN = WebBrowser1.Document.GetElementById("cifNo").GetAttribute("Value").Trim
 
         Dim stClassrm As String = ""
-        If ExistID("classroom") Then stClassrm = WebBrowser1.Document.GetElementById("classroom").GetAttribute("Value").ToString.Trim
+        If ExistID("classroom") Then stClassrm = WebBrowser1.Document.GetElementById("classroom").GetAttribute("Value").Trim
 
         Dim stTitle As String = ""
-        If ExistID("titleCode") Then stTitle = WebBrowser1.Document.GetElementById("titleCode").GetAttribute("Value").ToString.Trim
+        If ExistID("titleCode") Then stTitle = WebBrowser1.Document.GetElementById("titleCode").GetAttribute("Value").Trim
 
         Dim stEng_LName As String = ""
-        If ExistID("lastNameEn") Then stEng_LName = WebBrowser1.Document.GetElementById("lastNameEn").GetAttribute("Value").ToString.Trim
+        If ExistID("lastNameEn") Then stEng_LName = WebBrowser1.Document.GetElementById("lastNameEn").GetAttribute("Value").Trim
 
         Dim stEng_FName As String = ""
-        If ExistID("firstNameEn") Then stEng_FName = WebBrowser1.Document.GetElementById("firstNameEn").GetAttribute("Value").ToString.Trim
+        If ExistID("firstNameEn") Then stEng_FName = WebBrowser1.Document.GetElementById("firstNameEn").GetAttribute("Value").Trim
 
 
         Dim stBirth_Day As String = ""
-        If ExistID("birthDate") Then stBirth_Day = WebBrowser1.Document.GetElementById("birthDate").GetAttribute("Value").ToString.Trim
+        If ExistID("birthDate") Then stBirth_Day = WebBrowser1.Document.GetElementById("birthDate").GetAttribute("Value").Trim
 
         Dim stBirth_Prv As String = ""
-        If ExistID("birthProvinceCode") Then stBirth_Prv = WebBrowser1.Document.GetElementById("birthProvinceCode").GetAttribute("Value").ToString.Trim
+        If ExistID("birthProvinceCode") Then stBirth_Prv = WebBrowser1.Document.GetElementById("birthProvinceCode").GetAttribute("Value").Trim
 
         Dim stLevel_Dtl As String = ""
-        If ExistID("levelDtlCode") Then stLevel_Dtl = WebBrowser1.Document.GetElementById("levelDtlCode").GetAttribute("Value").ToString.Trim
+        If ExistID("levelDtlCode") Then stLevel_Dtl = WebBrowser1.Document.GetElementById("levelDtlCode").GetAttribute("Value").Trim
 
         Dim stCifT As String = ""
-        If ExistID("cifType") Then stCifT = WebBrowser1.Document.GetElementById("cifType").GetAttribute("Value").ToString.Trim
+        If ExistID("cifType") Then stCifT = WebBrowser1.Document.GetElementById("cifType").GetAttribute("Value").Trim
 
         Dim stStdTyp As String = ""
-        If ExistID("studentTypeCode") Then stStdTyp = WebBrowser1.Document.GetElementById("studentTypeCode").GetAttribute("Value").ToString.Trim
+        If ExistID("studentTypeCode") Then stStdTyp = WebBrowser1.Document.GetElementById("studentTypeCode").GetAttribute("Value").Trim
 
         Dim psProvince As String = ""
-        If ExistID("psProvinceCode") Then psProvince = WebBrowser1.Document.GetElementById("psProvinceCode").GetAttribute("Value").ToString.Trim
+        If ExistID("psProvinceCode") Then psProvince = WebBrowser1.Document.GetElementById("psProvinceCode").GetAttribute("Value").Trim
         Dim psHomeIdNo As String = ""
-        If ExistID("psHomeIdNo") Then psHomeIdNo = WebBrowser1.Document.GetElementById("psHomeIdNo").GetAttribute("Value").ToString.Trim
+        If ExistID("psHomeIdNo") Then psHomeIdNo = WebBrowser1.Document.GetElementById("psHomeIdNo").GetAttribute("Value").Trim
         Dim psHomeNo As String = ""
-        If ExistID("psHomeNo") Then psHomeNo = WebBrowser1.Document.GetElementById("psHomeNo").GetAttribute("Value").ToString.Trim
+        If ExistID("psHomeNo") Then psHomeNo = WebBrowser1.Document.GetElementById("psHomeNo").GetAttribute("Value").Trim
         Dim psMoo As String = ""
-        If ExistID("psMoo") Then psMoo = WebBrowser1.Document.GetElementById("psMoo").GetAttribute("Value").ToString.Trim
+        If ExistID("psMoo") Then psMoo = WebBrowser1.Document.GetElementById("psMoo").GetAttribute("Value").Trim
         Dim psStreet As String = ""
-        If ExistID("psStreet") Then psStreet = WebBrowser1.Document.GetElementById("psStreet").GetAttribute("Value").ToString.Trim
+        If ExistID("psStreet") Then psStreet = WebBrowser1.Document.GetElementById("psStreet").GetAttribute("Value").Trim
         Dim psPostalCode As String = ""
-        If ExistID("psPostalCode") Then psPostalCode = WebBrowser1.Document.GetElementById("psPostalCode").GetAttribute("Value").ToString.Trim
+        If ExistID("psPostalCode") Then psPostalCode = WebBrowser1.Document.GetElementById("psPostalCode").GetAttribute("Value").Trim
         Dim psTelNo As String = ""
-        If ExistID("psTelNo") Then psTelNo = WebBrowser1.Document.GetElementById("psTelNo").GetAttribute("Value").ToString.Trim
+        If ExistID("psTelNo") Then psTelNo = WebBrowser1.Document.GetElementById("psTelNo").GetAttribute("Value").Trim
         Dim Std_Email As String = ""
-        If ExistID("email") Then Std_Email = WebBrowser1.Document.GetElementById("email").GetAttribute("Value").ToString.Trim
+        If ExistID("email") Then Std_Email = WebBrowser1.Document.GetElementById("email").GetAttribute("Value").Trim
         Dim LivePro As String = ""
-        If ExistID("provinceCode") Then LivePro = WebBrowser1.Document.GetElementById("provinceCode").GetAttribute("Value").ToString.Trim
+        If ExistID("provinceCode") Then LivePro = WebBrowser1.Document.GetElementById("provinceCode").GetAttribute("Value").Trim
         Dim HomeId As String = ""
-        If ExistID("homeIdNo") Then HomeId = WebBrowser1.Document.GetElementById("homeIdNo").GetAttribute("Value").ToString.Trim
+        If ExistID("homeIdNo") Then HomeId = WebBrowser1.Document.GetElementById("homeIdNo").GetAttribute("Value").Trim
         Dim HomeNo As String = ""
-        If ExistID("homeNo") Then HomeNo = WebBrowser1.Document.GetElementById("homeNo").GetAttribute("Value").ToString.Trim
+        If ExistID("homeNo") Then HomeNo = WebBrowser1.Document.GetElementById("homeNo").GetAttribute("Value").Trim
         Dim moo As String = ""
-        If ExistID("moo") Then moo = WebBrowser1.Document.GetElementById("moo").GetAttribute("Value").ToString.Trim
+        If ExistID("moo") Then moo = WebBrowser1.Document.GetElementById("moo").GetAttribute("Value").Trim
         Dim street As String = ""
-        If ExistID("street") Then street = WebBrowser1.Document.GetElementById("street").GetAttribute("Value").ToString.Trim
+        If ExistID("street") Then street = WebBrowser1.Document.GetElementById("street").GetAttribute("Value").Trim
         Dim postal_Code As String = ""
-        If ExistID("postalCode") Then postal_Code = WebBrowser1.Document.GetElementById("postalCode").GetAttribute("Value").ToString.Trim
+        If ExistID("postalCode") Then postal_Code = WebBrowser1.Document.GetElementById("postalCode").GetAttribute("Value").Trim
         Dim telNo As String = ""
-        If ExistID("telNo") Then telNo = WebBrowser1.Document.GetElementById("telNo").GetAttribute("Value").ToString.Trim
+        If ExistID("telNo") Then telNo = WebBrowser1.Document.GetElementById("telNo").GetAttribute("Value").Trim
 
         Dim FzName As String = ""
-        If ExistID("fatherFirstNameTh") Then FzName = WebBrowser1.Document.GetElementById("fatherFirstNameTh").GetAttribute("Value").ToString.Trim
+        If ExistID("fatherFirstNameTh") Then FzName = WebBrowser1.Document.GetElementById("fatherFirstNameTh").GetAttribute("Value").Trim
         Dim FsName As String = ""
-        If ExistID("fatherLastNameTh") Then FsName = WebBrowser1.Document.GetElementById("fatherLastNameTh").GetAttribute("Value").ToString.Trim
+        If ExistID("fatherLastNameTh") Then FsName = WebBrowser1.Document.GetElementById("fatherLastNameTh").GetAttribute("Value").Trim
         Dim FPIN As String = ""
-        If ExistID("fatherCifNo") Then FPIN = WebBrowser1.Document.GetElementById("fatherCifNo").GetAttribute("Value").ToString.Trim
+        If ExistID("fatherCifNo") Then FPIN = WebBrowser1.Document.GetElementById("fatherCifNo").GetAttribute("Value").Trim
 
         Dim MzName As String = ""
-        If ExistID("motherFirstNameTh") Then MzName = WebBrowser1.Document.GetElementById("motherFirstNameTh").GetAttribute("Value").ToString.Trim
+        If ExistID("motherFirstNameTh") Then MzName = WebBrowser1.Document.GetElementById("motherFirstNameTh").GetAttribute("Value").Trim
         Dim MsName As String = ""
-        If ExistID("motherLastNameTh") Then MsName = WebBrowser1.Document.GetElementById("motherLastNameTh").GetAttribute("Value").ToString.Trim
+        If ExistID("motherLastNameTh") Then MsName = WebBrowser1.Document.GetElementById("motherLastNameTh").GetAttribute("Value").Trim
         Dim MPIN As String = ""
-        If ExistID("motherCifNo") Then MPIN = WebBrowser1.Document.GetElementById("motherCifNo").GetAttribute("Value").ToString.Trim
+        If ExistID("motherCifNo") Then MPIN = WebBrowser1.Document.GetElementById("motherCifNo").GetAttribute("Value").Trim
 
         Dim PzName As String = ""
-        If ExistID("parentFirstNameTh") Then PzName = WebBrowser1.Document.GetElementById("parentFirstNameTh").GetAttribute("Value").ToString.Trim
+        If ExistID("parentFirstNameTh") Then PzName = WebBrowser1.Document.GetElementById("parentFirstNameTh").GetAttribute("Value").Trim
         Dim PsName As String = ""
-        If ExistID("parentLastNameTh") Then PsName = WebBrowser1.Document.GetElementById("parentLastNameTh").GetAttribute("Value").ToString.Trim
+        If ExistID("parentLastNameTh") Then PsName = WebBrowser1.Document.GetElementById("parentLastNameTh").GetAttribute("Value").Trim
 
         Dim PPIN As String = ""
-        If ExistID("parentCifNo") Then PPIN = WebBrowser1.Document.GetElementById("parentCifNo").GetAttribute("Value").ToString.Trim
+        If ExistID("parentCifNo") Then PPIN = WebBrowser1.Document.GetElementById("parentCifNo").GetAttribute("Value").Trim
         Dim Fcif_Type As String = ""
-        If ExistID("fatherCifType") Then Fcif_Type = WebBrowser1.Document.GetElementById("fatherCifType").GetAttribute("Value").ToString.Trim
+        If ExistID("fatherCifType") Then Fcif_Type = WebBrowser1.Document.GetElementById("fatherCifType").GetAttribute("Value").Trim
 
         Dim Fincome As String = ""
-        If ExistID("fatherSalary") Then Fincome = WebBrowser1.Document.GetElementById("fatherSalary").GetAttribute("Value").ToString.Trim
+        If ExistID("fatherSalary") Then Fincome = WebBrowser1.Document.GetElementById("fatherSalary").GetAttribute("Value").Trim
         Dim FTel As String = ""
-        If ExistID("fatherTelNo") Then FTel = WebBrowser1.Document.GetElementById("fatherTelNo").GetAttribute("Value").ToString.Trim
+        If ExistID("fatherTelNo") Then FTel = WebBrowser1.Document.GetElementById("fatherTelNo").GetAttribute("Value").Trim
         Dim Mcif_Type As String = ""
-        If ExistID("motherCifType") Then Mcif_Type = WebBrowser1.Document.GetElementById("motherCifType").GetAttribute("Value").ToString.Trim
+        If ExistID("motherCifType") Then Mcif_Type = WebBrowser1.Document.GetElementById("motherCifType").GetAttribute("Value").Trim
 
 
         Dim Mincome As String = ""
-        If ExistID("motherSalary") Then Mincome = WebBrowser1.Document.GetElementById("motherSalary").GetAttribute("Value").ToString.Trim
+        If ExistID("motherSalary") Then Mincome = WebBrowser1.Document.GetElementById("motherSalary").GetAttribute("Value").Trim
         Dim MTel As String = ""
-        If ExistID("motherTelNo") Then MTel = WebBrowser1.Document.GetElementById("motherTelNo").GetAttribute("Value").ToString.Trim
+        If ExistID("motherTelNo") Then MTel = WebBrowser1.Document.GetElementById("motherTelNo").GetAttribute("Value").Trim
         Dim Acif_Type As String = ""
-        If ExistID("parentCifType") Then Acif_Type = WebBrowser1.Document.GetElementById("parentCifType").GetAttribute("Value").ToString.Trim
+        If ExistID("parentCifType") Then Acif_Type = WebBrowser1.Document.GetElementById("parentCifType").GetAttribute("Value").Trim
         Dim Aincome As String = ""
-        If ExistID("parentSalary") Then Aincome = WebBrowser1.Document.GetElementById("parentSalary").GetAttribute("Value").ToString.Trim
+        If ExistID("parentSalary") Then Aincome = WebBrowser1.Document.GetElementById("parentSalary").GetAttribute("Value").Trim
         Dim ATel As String = ""
-        If ExistID("parentTelNo") Then ATel = WebBrowser1.Document.GetElementById("parentTelNo").GetAttribute("Value").ToString.Trim
+        If ExistID("parentTelNo") Then ATel = WebBrowser1.Document.GetElementById("parentTelNo").GetAttribute("Value").Trim
 
 
         Dim Afam_rela As String = ""
-        If ExistID("parentFamilyRelationCode") Then Afam_rela = WebBrowser1.Document.GetElementById("parentFamilyRelationCode").GetAttribute("Value").ToString.Trim
+        If ExistID("parentFamilyRelationCode") Then Afam_rela = WebBrowser1.Document.GetElementById("parentFamilyRelationCode").GetAttribute("Value").Trim
 
         Dim blood_Code As String = ""
-        If ExistID("bloodCode") Then blood_Code = WebBrowser1.Document.GetElementById("bloodCode").GetAttribute("Value").ToString.Trim
+        If ExistID("bloodCode") Then blood_Code = WebBrowser1.Document.GetElementById("bloodCode").GetAttribute("Value").Trim
 
         Dim nation_Code As String = ""
-        If ExistID("nationCode") Then nation_Code = WebBrowser1.Document.GetElementById("nationCode").GetAttribute("Value").ToString.Trim
+        If ExistID("nationCode") Then nation_Code = WebBrowser1.Document.GetElementById("nationCode").GetAttribute("Value").Trim
 
         Dim race_Code As String = ""
-        If ExistID("raceCode") Then race_Code = WebBrowser1.Document.GetElementById("raceCode").GetAttribute("Value").ToString.Trim
+        If ExistID("raceCode") Then race_Code = WebBrowser1.Document.GetElementById("raceCode").GetAttribute("Value").Trim
         Dim rel_Code As String = ""
-        If ExistID("religionCode") Then rel_Code = WebBrowser1.Document.GetElementById("religionCode").GetAttribute("Value").ToString.Trim
+        If ExistID("religionCode") Then rel_Code = WebBrowser1.Document.GetElementById("religionCode").GetAttribute("Value").Trim
 
         Dim speakLanguage_Code As String = ""
-        If ExistID("speakLanguageCode") Then speakLanguage_Code = WebBrowser1.Document.GetElementById("speakLanguageCode").GetAttribute("Value").ToString.Trim
+        If ExistID("speakLanguageCode") Then speakLanguage_Code = WebBrowser1.Document.GetElementById("speakLanguageCode").GetAttribute("Value").Trim
 
         Dim speakOtherCode As String = ""
-        If ExistID("speakOtherCode") Then speakOtherCode = WebBrowser1.Document.GetElementById("speakOtherCode").GetAttribute("Value").ToString.Trim
+        If ExistID("speakOtherCode") Then speakOtherCode = WebBrowser1.Document.GetElementById("speakOtherCode").GetAttribute("Value").Trim
         Dim objectStatus As String = ""
-        If ExistID("objectStatus") Then objectStatus = WebBrowser1.Document.GetElementById("objectStatus").GetAttribute("Value").ToString.Trim
+        If ExistID("objectStatus") Then objectStatus = WebBrowser1.Document.GetElementById("objectStatus").GetAttribute("Value").Trim
 
         Dim marriage_Status As String = ""
-        If ExistID("marriageStatusCode") Then marriage_Status = WebBrowser1.Document.GetElementById("marriageStatusCode").GetAttribute("Value").ToString.Trim
+        If ExistID("marriageStatusCode") Then marriage_Status = WebBrowser1.Document.GetElementById("marriageStatusCode").GetAttribute("Value").Trim
         Dim defor_Code As String = ""
-        If ExistID("deformityCode") Then defor_Code = WebBrowser1.Document.GetElementById("deformityCode").GetAttribute("Value").ToString.Trim
+        If ExistID("deformityCode") Then defor_Code = WebBrowser1.Document.GetElementById("deformityCode").GetAttribute("Value").Trim
 
         Dim Goto_School As String = ""
-        If ExistID("journeyTypeCode") Then Goto_School = WebBrowser1.Document.GetElementById("journeyTypeCode").GetAttribute("Value").ToString.Trim
+        If ExistID("journeyTypeCode") Then Goto_School = WebBrowser1.Document.GetElementById("journeyTypeCode").GetAttribute("Value").Trim
 
         Dim Talent As String = ""
-        If ExistID("ability") Then Talent = WebBrowser1.Document.GetElementById("ability").GetAttribute("Value").ToString.Trim
+        If ExistID("ability") Then Talent = WebBrowser1.Document.GetElementById("ability").GetAttribute("Value").Trim
         Dim stWeight As String = ""
-        If ExistID("weight") Then stWeight = WebBrowser1.Document.GetElementById("weight").GetAttribute("Value").ToString.Trim
+        If ExistID("weight") Then stWeight = WebBrowser1.Document.GetElementById("weight").GetAttribute("Value").Trim
 
         Dim stHeight As String = ""
-        If ExistID("height") Then stHeight = WebBrowser1.Document.GetElementById("height").GetAttribute("Value").ToString.Trim
+        If ExistID("height") Then stHeight = WebBrowser1.Document.GetElementById("height").GetAttribute("Value").Trim
 
         Dim stGender As String = ""
-        If ExistID("genderCode") Then stGender = WebBrowser1.Document.GetElementById("genderCode").GetAttribute("Value").ToString.Trim
+        If ExistID("genderCode") Then stGender = WebBrowser1.Document.GetElementById("genderCode").GetAttribute("Value").Trim
         Dim stRubber As String = ""
-        If ExistID("rubberDt") Then stRubber = WebBrowser1.Document.GetElementById("rubberDt").GetAttribute("Value").ToString.Trim
+        If ExistID("rubberDt") Then stRubber = WebBrowser1.Document.GetElementById("rubberDt").GetAttribute("Value").Trim
         Dim stTime As String = ""
-        If ExistID("timeDt") Then stTime = WebBrowser1.Document.GetElementById("timeDt").GetAttribute("Value").ToString.Trim
+        If ExistID("timeDt") Then stTime = WebBrowser1.Document.GetElementById("timeDt").GetAttribute("Value").Trim
         TextID.Text = stID
         TxtfirstNameTh.Text = stName
         TxtlastNameTh.Text = stLastName
@@ -655,10 +655,10 @@ Public Class Mackerel2
                     sCMD.CommandText = "Update DownLoad set ID = @p1,firstName = @p2,lastName = @p3 where PIN = @p4"
                     sCMD.Parameters.Clear()
 
-                    sCMD.Parameters.AddWithValue("@p1", CStr(stID.Trim))
-                    sCMD.Parameters.AddWithValue("@p2", CStr(stName.Trim))
-                    sCMD.Parameters.AddWithValue("@p3", CStr(stLastName.Trim))
-                    sCMD.Parameters.AddWithValue("@p4", CStr(stPIN.Trim))
+                    sCMD.Parameters.AddWithValue("@p1", stID.Trim)
+                    sCMD.Parameters.AddWithValue("@p2", stName.Trim)
+                    sCMD.Parameters.AddWithValue("@p3", stLastName.Trim)
+                    sCMD.Parameters.AddWithValue("@p4", stPIN.Trim)
 
                     sCMD.ExecuteNonQuery()
                     sConn.Close()
@@ -677,10 +677,10 @@ Public Class Mackerel2
                     sCMD.Parameters.Clear()
 
 
-                    sCMD.Parameters.AddWithValue("@p1", CStr(stID.Trim))
-                    sCMD.Parameters.AddWithValue("@p2", CStr(stName.Trim))
-                    sCMD.Parameters.AddWithValue("@p3", CStr(stLastName.Trim))
-                    sCMD.Parameters.AddWithValue("@p4", CStr(stPIN.Trim))
+                    sCMD.Parameters.AddWithValue("@p1", stID.Trim)
+                    sCMD.Parameters.AddWithValue("@p2", stName.Trim)
+                    sCMD.Parameters.AddWithValue("@p3", stLastName.Trim)
+                    sCMD.Parameters.AddWithValue("@p4", stPIN.Trim)
                     sCMD.ExecuteNonQuery()
                     sConn.Close()
                 Catch ex As Exception
@@ -727,54 +727,54 @@ Public Class Mackerel2
                 sCMD2.CommandText = "Update DownLoad set ROOM = @p1,BIRTHDAY = @p2,EFIRSTNAME = @p3,ELASTNAME = @p4,PREFIX = @p5,BPROVINCE = @p6,Blood_Group = @p7,Nationality = @p8,Race = @p9,RELIGION = @p10,FM_Status = @p11,CRIPPLE = @p12,TRAVELBY = @p13,A_Relation = @p14,Home_ID = @p15,P_NO = @p16,P_GROUP = @p17,P_STREET = @p18,P_PROVINCE = @p19,P_AMPHUR = @p20,P_TUMBOL = @p21,P_ZIP = @p22,P_PHONE = @p23,E_Mail = @p24,F_NAME = @p25,F_PIN = @p26,F_EARN = @p27,F_Mobile = @p28,M_NAME = @p29,M_PIN = @p30,M_EARN = @p31,M_Mobile = @p32,A_NAME = @p33,A_PIN = @p34,A_EARN = @p35,A_Mobile = @p36,Sex = @p37,S_HM_FAR = @p38,S_HM_TIME = @p39,TALENT = @p40,WEIGHT = @p41,HEIGHT = @p42 where ID = @p0"
                 sCMD2.Parameters.Clear()
 
-                sCMD2.Parameters.AddWithValue("@p1", CStr(stClassrm.Trim))
-                sCMD2.Parameters.AddWithValue("@p2", CStr(stBirth_Day.Trim))
-                sCMD2.Parameters.AddWithValue("@p3", CStr(stEng_FName.Trim))
-                sCMD2.Parameters.AddWithValue("@p4", CStr(stEng_LName.Trim))
-                sCMD2.Parameters.AddWithValue("@p5", CStr(titleName.Trim))
-                sCMD2.Parameters.AddWithValue("@p6", CStr(birthProvinceName.Trim))
-                sCMD2.Parameters.AddWithValue("@p7", CStr(blood_Code.Trim))
-                sCMD2.Parameters.AddWithValue("@p8", CStr(nation_Code.Trim))
-                sCMD2.Parameters.AddWithValue("@p9", CStr(race_Code.Trim))
-                sCMD2.Parameters.AddWithValue("@p10", CStr(rel_Code.Trim))
-                sCMD2.Parameters.AddWithValue("@p11", CStr(marriage_Status.Trim))
-                sCMD2.Parameters.AddWithValue("@p12", CStr(defor_Code.Trim))
-                sCMD2.Parameters.AddWithValue("@p13", CStr(Goto_School.Trim))
-                sCMD2.Parameters.AddWithValue("@p14", CStr(Afam_rela.Trim))
-                sCMD2.Parameters.AddWithValue("@p15", CStr(psHomeIdNo.Trim))
-                sCMD2.Parameters.AddWithValue("@p16", CStr(psHomeNo.Trim))
-                sCMD2.Parameters.AddWithValue("@p17", CStr(psMoo.Trim))
-                sCMD2.Parameters.AddWithValue("@p18", CStr(psStreet.Trim))
+                sCMD2.Parameters.AddWithValue("@p1", stClassrm.Trim)
+                sCMD2.Parameters.AddWithValue("@p2", stBirth_Day.Trim)
+                sCMD2.Parameters.AddWithValue("@p3", stEng_FName.Trim)
+                sCMD2.Parameters.AddWithValue("@p4", stEng_LName.Trim)
+                sCMD2.Parameters.AddWithValue("@p5", titleName.Trim)
+                sCMD2.Parameters.AddWithValue("@p6", birthProvinceName.Trim)
+                sCMD2.Parameters.AddWithValue("@p7", blood_Code.Trim)
+                sCMD2.Parameters.AddWithValue("@p8", nation_Code.Trim)
+                sCMD2.Parameters.AddWithValue("@p9", race_Code.Trim)
+                sCMD2.Parameters.AddWithValue("@p10", rel_Code.Trim)
+                sCMD2.Parameters.AddWithValue("@p11", marriage_Status.Trim)
+                sCMD2.Parameters.AddWithValue("@p12", defor_Code.Trim)
+                sCMD2.Parameters.AddWithValue("@p13", Goto_School.Trim)
+                sCMD2.Parameters.AddWithValue("@p14", Afam_rela.Trim)
+                sCMD2.Parameters.AddWithValue("@p15", psHomeIdNo.Trim)
+                sCMD2.Parameters.AddWithValue("@p16", psHomeNo.Trim)
+                sCMD2.Parameters.AddWithValue("@p17", psMoo.Trim)
+                sCMD2.Parameters.AddWithValue("@p18", psStreet.Trim)
 
-                sCMD2.Parameters.AddWithValue("@p19", CStr(psProvinceName.Trim))
-                sCMD2.Parameters.AddWithValue("@p20", CStr(""))
-                sCMD2.Parameters.AddWithValue("@p21", CStr(""))
-                sCMD2.Parameters.AddWithValue("@p22", CStr(psPostalCode.Trim))
-                sCMD2.Parameters.AddWithValue("@p23", CStr(psTelNo.Trim))
+                sCMD2.Parameters.AddWithValue("@p19", psProvinceName.Trim)
+                sCMD2.Parameters.AddWithValue("@p20", "")
+                sCMD2.Parameters.AddWithValue("@p21", "")
+                sCMD2.Parameters.AddWithValue("@p22", psPostalCode.Trim)
+                sCMD2.Parameters.AddWithValue("@p23", psTelNo.Trim)
 
-                sCMD2.Parameters.AddWithValue("@p24", CStr(Std_Email.Trim))
-                sCMD2.Parameters.AddWithValue("@p25", CStr(fatherName.Trim))
-                sCMD2.Parameters.AddWithValue("@p26", CStr(FPIN.Trim))
-                sCMD2.Parameters.AddWithValue("@p27", CStr(Fincome.Trim))
-                sCMD2.Parameters.AddWithValue("@p28", CStr(FTel.Trim))
+                sCMD2.Parameters.AddWithValue("@p24", Std_Email.Trim)
+                sCMD2.Parameters.AddWithValue("@p25", fatherName.Trim)
+                sCMD2.Parameters.AddWithValue("@p26", FPIN.Trim)
+                sCMD2.Parameters.AddWithValue("@p27", Fincome.Trim)
+                sCMD2.Parameters.AddWithValue("@p28", FTel.Trim)
 
-                sCMD2.Parameters.AddWithValue("@p29", CStr(motherName.Trim))
-                sCMD2.Parameters.AddWithValue("@p30", CStr(MPIN.Trim))
-                sCMD2.Parameters.AddWithValue("@p31", CStr(Mincome.Trim))
-                sCMD2.Parameters.AddWithValue("@p32", CStr(MTel.Trim))
+                sCMD2.Parameters.AddWithValue("@p29", motherName.Trim)
+                sCMD2.Parameters.AddWithValue("@p30", MPIN.Trim)
+                sCMD2.Parameters.AddWithValue("@p31", Mincome.Trim)
+                sCMD2.Parameters.AddWithValue("@p32", MTel.Trim)
 
-                sCMD2.Parameters.AddWithValue("@p33", CStr(parentName.Trim))
-                sCMD2.Parameters.AddWithValue("@p34", CStr(PPIN.Trim))
-                sCMD2.Parameters.AddWithValue("@p35", CStr(Aincome.Trim))
-                sCMD2.Parameters.AddWithValue("@p36", CStr(ATel.Trim))
-                sCMD2.Parameters.AddWithValue("@p37", CStr(sexcode.Trim))
-                sCMD2.Parameters.AddWithValue("@p38", CStr(stRubber.Trim))
-                sCMD2.Parameters.AddWithValue("@p39", CStr(stTime.Trim))
-                sCMD2.Parameters.AddWithValue("@p40", CStr(Talent.Trim))
+                sCMD2.Parameters.AddWithValue("@p33", parentName.Trim)
+                sCMD2.Parameters.AddWithValue("@p34", PPIN.Trim)
+                sCMD2.Parameters.AddWithValue("@p35", Aincome.Trim)
+                sCMD2.Parameters.AddWithValue("@p36", ATel.Trim)
+                sCMD2.Parameters.AddWithValue("@p37", sexcode.Trim)
+                sCMD2.Parameters.AddWithValue("@p38", stRubber.Trim)
+                sCMD2.Parameters.AddWithValue("@p39", stTime.Trim)
+                sCMD2.Parameters.AddWithValue("@p40", Talent.Trim)
 
-                sCMD2.Parameters.AddWithValue("@p41", CStr(stWeight.Trim))
-                sCMD2.Parameters.AddWithValue("@p42", CStr(stHeight.Trim))
-                sCMD2.Parameters.AddWithValue("@p0", CStr(stID.Trim))
+                sCMD2.Parameters.AddWithValue("@p41", stWeight.Trim)
+                sCMD2.Parameters.AddWithValue("@p42", stHeight.Trim)
+                sCMD2.Parameters.AddWithValue("@p0", stID.Trim)
 
                 sCMD2.ExecuteNonQuery()
                 sConn2.Close()
